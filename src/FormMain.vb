@@ -52,8 +52,8 @@ Public Class FormMain
             Return strRetVal
         Else
             ' An unquoted field holding a quote, such as 12" Ball without the surrounding quotes,
-            ' fails the match. ImportList does not catch this, so the lines after it are not
-            ' imported.
+            ' fails the match. ImportList shows this message, skips the line and imports the
+            ' lines after it.
             Throw New ApplicationException("Bad CSV line: " & strLine)
         End If
 
@@ -154,7 +154,12 @@ Public Class FormMain
             Dim FoundHeader As Boolean = False
             Dim PreviousHeader As Boolean = False
             For z As Integer = 0 To arLines.Length - 1
-                arLine = DecodeCSV(arLines(z))
+                Try
+                    arLine = DecodeCSV(arLines(z))
+                Catch ex As ApplicationException
+                    MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Line Not Imported")
+                    Continue For
+                End Try
                 PreviousHeader = FoundHeader
                 GetHeaderColumns(arLine, TitleRow, YearRow, FoundHeader)
                 ' The line that first sets FoundHeader is treated as the header and is not
@@ -162,12 +167,12 @@ Public Class FormMain
                 If FoundHeader And (PreviousHeader = FoundHeader) Then
                     With DataGridView1
                         ' Lines whose first field is empty or exactly "title" are skipped,
-                        ' whichever column holds the title.
+                        ' whichever column holds the title, and so are lines too short to hold it.
                         If Len(arLine(0)) > 0 And
-                            LCase(arLine(0)) <> "title" Then
+                            LCase(arLine(0)) <> "title" And TitleRow < arLine.Length Then
                             .Rows.Add(1)
                             .Rows(x).Cells(0).Value = arLine(TitleRow)
-                            If YearRow >= 0 Then
+                            If YearRow >= 0 And YearRow < arLine.Length Then
                                 .Rows(x).Cells(1).Value = arLine(YearRow)
                             End If
                             x += 1
@@ -286,33 +291,31 @@ Public Class FormMain
             Next zz
 
             ReturnMessage = Nothing
-            If SuccessFileCount > 0 Or SuccessFileReplacedCount > 0 Or FileExistCount > 0 Then
-                If SuccessFileCount > 0 Then
-                    ReturnMessage = SuccessFileCount & " Video Files created"
-                End If
-                If SuccessFileReplacedCount > 0 Then
-                    If Not ReturnMessage = Nothing Then
-                        ReturnMessage += vbNewLine
-                    End If
-                    ReturnMessage = String.Format("{0}{1} Video Files replaced", ReturnMessage, SuccessFileReplacedCount)
-                End If
-                If FileExistCount > 0 Then
-                    If Not ReturnMessage = Nothing Then
-                        ReturnMessage += vbNewLine
-                    End If
-                    ReturnMessage = String.Format("{0}{1} Video Files already exist", ReturnMessage, FileExistCount)
-                End If
+            If SuccessFileCount > 0 Then
+                ReturnMessage = SuccessFileCount & " Video Files created"
+            End If
+            If SuccessFileReplacedCount > 0 Then
                 If Not ReturnMessage = Nothing Then
-                    If SuccessFileReplacedCount > 0 Or SuccessFileCount > 0 Then
-                        ReturnMessage += String.Format("{0}{0}In the Directory :{0}{1}", vbNewLine, TextBox_ToDirectory.Text)
-                    Else
-                        ReturnMessage += vbNewLine + vbNewLine + "Try selecting the Replace Option"
-                    End If
-                    MsgBox(ReturnMessage, MsgBoxStyle.Information, "Insert DVD Videos Created/Replaced")
-                Else
-                    ReturnMessage = "DVD/BluRays Entered/Imported."
-                    MsgBox(ReturnMessage, MsgBoxStyle.Exclamation, "No Videos Created")
+                    ReturnMessage += vbNewLine
                 End If
+                ReturnMessage = String.Format("{0}{1} Video Files replaced", ReturnMessage, SuccessFileReplacedCount)
+            End If
+            If FileExistCount > 0 Then
+                If Not ReturnMessage = Nothing Then
+                    ReturnMessage += vbNewLine
+                End If
+                ReturnMessage = String.Format("{0}{1} Video Files already exist", ReturnMessage, FileExistCount)
+            End If
+            If Not ReturnMessage = Nothing Then
+                If SuccessFileReplacedCount > 0 Or SuccessFileCount > 0 Then
+                    ReturnMessage += String.Format("{0}{0}In the Directory :{0}{1}", vbNewLine, TextBox_ToDirectory.Text)
+                Else
+                    ReturnMessage += vbNewLine + vbNewLine + "Try selecting the Replace Option"
+                End If
+                MsgBox(ReturnMessage, MsgBoxStyle.Information, "Insert DVD Videos Created/Replaced")
+            Else
+                ReturnMessage = "DVD/BluRays Entered/Imported."
+                MsgBox(ReturnMessage, MsgBoxStyle.Exclamation, "No Videos Created")
             End If
             ' The list is saved before the grid is cleared, because clearing first would save an
             ' empty list. Both steps run even when no file was created.
@@ -434,8 +437,8 @@ Public Class FormMain
     End Sub
 
     Private Sub Save_File()
-        ' hh is the 12-hour hour, so a save at 14:05:07 gives 020507 for the time part.
-        Dim strCSVFilename As String = "DVDList" & "_" & Format(Now(), "yyyyMMddhhmmss")
+        ' HH is the 24-hour hour, so a save at 14:05:07 gives 140507 for the time part.
+        Dim strCSVFilename As String = "DVDList" & "_" & Format(Now(), "yyyyMMddHHmmss")
         Dim totalDVDTitlesWritten As Integer = 0
         ' The list is written next to the executable, not in the destination folder.
         Dim DVDTitleFilename As String = String.Format("{0}\{1}", My.Application.Info.DirectoryPath, strCSVFilename) & ".csv"
@@ -449,12 +452,12 @@ Public Class FormMain
         For eachRow As Integer = 0 To DataGridView1.RowCount - 1
 
             If Len(DataGridView1.Rows(eachRow).Cells(0).Value) > 0 Then
-                ' Both fields are wrapped in quotes, so titles with commas read back through
-                ' DecodeCSV as a single field.
+                ' Both fields are wrapped in quotes and their quotes doubled, so titles with commas
+                ' or quotes read back through DecodeCSV as a single field.
                 oWriter.WriteLine(String.Format("{0}{1}{0},{0}{2}{0}",
                                                 Chr(34),
-                                                DataGridView1.Rows(eachRow).Cells(0).Value,
-                                                DataGridView1.Rows(eachRow).Cells(1).Value))
+                                                Replace(DataGridView1.Rows(eachRow).Cells(0).Value, Chr(34), Chr(34) & Chr(34)),
+                                                Replace(DataGridView1.Rows(eachRow).Cells(1).Value, Chr(34), Chr(34) & Chr(34))))
                 totalDVDTitlesWritten += 1
             End If
         Next

@@ -40,12 +40,12 @@ Public Class FormMainTests
     End Function
 
     ' The user picks a file in the dialog that the button opened.
-    Private Sub ChooseFile(button As Button, fileName As String)
+    Private Function ChooseFile(button As Button, fileName As String) As List(Of String)
         Run(AddressOf button.PerformClick)
         form.OpenFileDialog1.FileName = fileName
-        GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).
-            Invoke(form.OpenFileDialog1, {New CancelEventArgs})
-    End Sub
+        Return Run(Sub() GetType(FileDialog).GetMethod("OnFileOk", BindingFlags.NonPublic Or BindingFlags.Instance).
+            Invoke(form.OpenFileDialog1, {New CancelEventArgs}))
+    End Function
 
     Private Function GridRows() As String()
         Return form.DataGridView1.Rows.Cast(Of DataGridViewRow)().Where(Function(r) Not r.IsNewRow).
@@ -111,11 +111,12 @@ Public Class FormMainTests
 
     <Fact>
     Public Sub ImportCsvTakesTheTitleAndYearColumnsBelowTheHeader()
-        Dim csv As String = WriteCsv("Id,Movie Title,Year", "1,Heat,1995", ",Ghost,1990", "2,""Alien, The"",1979")
+        Dim csv As String = WriteCsv("Id,Movie Title,Year", "1,Heat,1995", ",Ghost,1990", "2,""Alien, The"",1979",
+                                     "3,Ran", "4", "5,12"" Ball,2000", "6,Up,2009")
 
-        ChooseFile(form.Button_ImportCSV, csv)
+        Assert.Equal({"Line Not Imported"}, ChooseFile(form.Button_ImportCSV, csv))
 
-        Assert.Equal({"Heat|1995", "Alien, The|1979"}, GridRows())
+        Assert.Equal({"Heat|1995", "Alien, The|1979", "Ran|", "Up|2009"}, GridRows())
         Assert.Equal("", form.TextBox_ImportCSV.Text)
     End Sub
 
@@ -140,15 +141,16 @@ Public Class FormMainTests
     Public Sub SaveListWritesACsvBesideTheProgramThatImportsBack()
         form.DataGridView1.Rows.Add("Heat", "1995")
         form.DataGridView1.Rows.Add("Alien, The", "1979")
+        form.DataGridView1.Rows.Add("12"" Ball", Nothing)
 
         Assert.Equal({"DVD List Saved"}, Run(AddressOf form.Button_SaveList.PerformClick))
 
         Dim saved As String = form.TextBox_ImportCSV.Text
         Dim name As Match = Regex.Match(saved, "^(.*)\\DVDList_\d{14}\.csv$")
         Assert.Equal(Path.GetDirectoryName(GetType(FormMain).Assembly.Location), name.Groups(1).Value)
-        Assert.Equal({"Title, Year Released", """Heat"",""1995""", """Alien, The"",""1979"""}, File.ReadAllLines(saved))
+        Assert.Equal({"Title, Year Released", """Heat"",""1995""", """Alien, The"",""1979""", """12"""" Ball"","""""}, File.ReadAllLines(saved))
         ChooseFile(form.Button_ImportCSV, saved)
-        Assert.Equal({"Heat|1995", "Alien, The|1979", "Heat|1995", "Alien, The|1979"}, GridRows())
+        Assert.Equal({"Heat|1995", "Alien, The|1979", "12"" Ball|", "Heat|1995", "Alien, The|1979", "12"" Ball|"}, GridRows())
         File.Delete(saved)
     End Sub
 
