@@ -44,8 +44,7 @@ Public Class FormMain
             ' middle one is empty.
             Dim strRetVal(numCaptures - 1) As String
             For i As Integer = 0 To numCaptures - 1
-                Dim oCapture As Capture = nGroup.Captures(i)
-                strRetVal(i) = oCapture.Value
+                strRetVal(i) = nGroup.Captures(i).Value
                 ' remove escape chars out of quoted strings
                 strRetVal(i) = strRetVal(i).Replace("""""", """")
             Next
@@ -66,9 +65,7 @@ Public Class FormMain
         ' Run Folder Dialog to Select Directory
         '
         ' *******************************************************************************
-        Dim FolderBrowser As DialogResult
-        FolderBrowser = FolderBrowserDialog1.ShowDialog()
-        If FolderBrowser = Windows.Forms.DialogResult.OK Then
+        If FolderBrowserDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
             TextBox_ToDirectory.Text = FolderBrowserDialog1.SelectedPath
         End If
     End Sub
@@ -191,10 +188,10 @@ Public Class FormMain
         '
         ' *******************************************************************************
         If OpenFileDialog1.DefaultExt = "CSV" Then
-            TextBox_ImportCSV.Text = OpenFileDialog1.FileName.ToString
+            TextBox_ImportCSV.Text = OpenFileDialog1.FileName
             ImportList()
         Else
-            TextBox_DummyAVI.Text = OpenFileDialog1.FileName.ToString
+            TextBox_DummyAVI.Text = OpenFileDialog1.FileName
         End If
     End Sub
 
@@ -262,7 +259,7 @@ Public Class FormMain
 
                     ' The extension comes from the last dot in the template path.
                     ' "C:\clips\InsertDVD.avi" gives ".avi", and a path with no dot gives ".wmv".
-                    PeriodPos = InStrRev(TextBox_DummyAVI.Text.ToString, ".")
+                    PeriodPos = InStrRev(TextBox_DummyAVI.Text, ".")
                     If PeriodPos > 0 Then
                         MessageText &= Mid(TextBox_DummyAVI.Text, PeriodPos)
                     Else
@@ -330,7 +327,7 @@ Public Class FormMain
         ' default file selection dialogue to dummy avi if loading form first time
         If Len(TextBox_DummyAVI.Text) = 0 Then
             ' As default strip the Assembly File name to allow for InsertDVD.WMV existing in most directories
-            Dim psfile As String = Application.ExecutablePath.ToString
+            Dim psfile As String = Application.ExecutablePath
             ' This searches the folder of the executable and then each parent folder for
             ' InsertDVD.wmv. For C:\a\b\app.exe it tries C:\a\b\, C:\a\ and then C:\, stopping at
             ' the first match.
@@ -438,7 +435,7 @@ Public Class FormMain
 
     Private Sub Save_File()
         ' HH is the 24-hour hour, so a save at 14:05:07 gives 140507 for the time part.
-        Dim strCSVFilename As String = "DVDList" & "_" & Format(Now(), "yyyyMMddHHmmss")
+        Dim strCSVFilename As String = "DVDList_" & Format(Now(), "yyyyMMddHHmmss")
         Dim totalDVDTitlesWritten As Integer = 0
         ' The list is written next to the executable, not in the destination folder.
         Dim DVDTitleFilename As String = String.Format("{0}\{1}", My.Application.Info.DirectoryPath, strCSVFilename) & ".csv"
