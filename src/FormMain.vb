@@ -85,7 +85,7 @@ Public Class FormMain
     End Sub
 
     Private Sub GetHeaderColumns(ByRef arLineContent() As String,
-                                 ByRef TitleRow As Integer, ByRef YearRow As Integer, ByRef FoundHeaderRow As Boolean)
+                                 ByRef TitleColumn As Integer, ByRef YearColumn As Integer, ByRef FoundHeaderRow As Boolean)
         ' *******************************************************************************
         '
         ' Extract the column header values from the first line in the CSV file.
@@ -101,8 +101,8 @@ Public Class FormMain
         If Not FoundHeaderRow Then
 
             ' This only runs until a header is found. Once FoundHeaderRow is True, later lines
-            ' leave TitleRow and YearRow as they are.
-            Dim Recordcount As Integer = 0
+            ' leave TitleColumn and YearColumn as they are.
+            Dim ColumnIndex As Integer = 0
             Dim lenTitle As Integer = 0
             Dim TitleHold As Integer = 0
 
@@ -112,23 +112,23 @@ Public Class FormMain
                 ' title column is 0 and the year column is 1.
                 If lenTitle < Len(strColname) Then
                     lenTitle = Len(strColname)
-                    TitleHold = Recordcount
+                    TitleHold = ColumnIndex
                 End If
                 ' Title is tested first, so a column named "title year" counts as the title. If
                 ' several columns match, the last one wins.
                 If InStr(strColname, "title") Then
-                    TitleRow = Recordcount
+                    TitleColumn = ColumnIndex
                 ElseIf InStr(strColname, "year") Then
-                    YearRow = Recordcount
+                    YearColumn = ColumnIndex
                 ElseIf (IsNumeric(strColname) And Len(strColname) = 4) Then
-                    YearRow = Recordcount
+                    YearColumn = ColumnIndex
                 End If
-                Recordcount += 1
+                ColumnIndex += 1
             Next
-            If TitleRow = -1 Then
+            If TitleColumn = -1 Then
                 ' If every field is empty, no header is found and the next line is tried.
                 If lenTitle > 0 Then
-                    TitleRow = TitleHold
+                    TitleColumn = TitleHold
                     FoundHeaderRow = True
                 End If
             Else
@@ -146,8 +146,8 @@ Public Class FormMain
             ' RowCount includes the blank new-entry row, so RowCount - 1 is the index the next
             ' added row takes.
             Dim x As Integer = DataGridView1.RowCount - 1
-            Dim TitleRow As Integer = -1
-            Dim YearRow As Integer = -1
+            Dim TitleColumn As Integer = -1
+            Dim YearColumn As Integer = -1
             Dim FoundHeader As Boolean = False
             Dim PreviousHeader As Boolean = False
             For z As Integer = 0 To arLines.Length - 1
@@ -158,7 +158,7 @@ Public Class FormMain
                     Continue For
                 End Try
                 PreviousHeader = FoundHeader
-                GetHeaderColumns(arLine, TitleRow, YearRow, FoundHeader)
+                GetHeaderColumns(arLine, TitleColumn, YearColumn, FoundHeader)
                 ' The line that first sets FoundHeader is treated as the header and is not
                 ' imported. This holds even when it was chosen only by the longest-field fallback.
                 If FoundHeader And (PreviousHeader = FoundHeader) Then
@@ -166,11 +166,11 @@ Public Class FormMain
                         ' Lines whose first field is empty or exactly "title" are skipped,
                         ' whichever column holds the title, and so are lines too short to hold it.
                         If Len(arLine(0)) > 0 And
-                            LCase(arLine(0)) <> "title" And TitleRow < arLine.Length Then
+                            LCase(arLine(0)) <> "title" And TitleColumn < arLine.Length Then
                             .Rows.Add(1)
-                            .Rows(x).Cells(0).Value = arLine(TitleRow)
-                            If YearRow >= 0 And YearRow < arLine.Length Then
-                                .Rows(x).Cells(1).Value = arLine(YearRow)
+                            .Rows(x).Cells(0).Value = arLine(TitleColumn)
+                            If YearColumn >= 0 And YearColumn < arLine.Length Then
+                                .Rows(x).Cells(1).Value = arLine(YearColumn)
                             End If
                             x += 1
                         End If
@@ -243,7 +243,7 @@ Public Class FormMain
             Dim SuccessFileReplacedCount As Integer = 0
             Dim FileExistCount As Integer = 0
             Dim ReturnMessage As String = Nothing
-            Dim MessageText As String = Nothing
+            Dim TargetFilename As String = Nothing
             Dim PeriodPos As Integer
             For zz As Integer = 0 To DataGridView1.RowCount - 1
 
@@ -252,32 +252,32 @@ Public Class FormMain
                     ' The year is added only when it is longer than three characters, and it is
                     ' not cleaned. "Heat" with "1995" gives "Heat (1995)".
                     If Len(DataGridView1.Rows(zz).Cells(1).Value) > 3 Then
-                        MessageText = String.Format("{0} ({1})", CleanTextforFilename(DataGridView1.Rows(zz).Cells(0).Value), DataGridView1.Rows(zz).Cells(1).Value)
+                        TargetFilename = String.Format("{0} ({1})", CleanTextforFilename(DataGridView1.Rows(zz).Cells(0).Value), DataGridView1.Rows(zz).Cells(1).Value)
                     Else
-                        MessageText = CleanTextforFilename(DataGridView1.Rows(zz).Cells(0).Value)
+                        TargetFilename = CleanTextforFilename(DataGridView1.Rows(zz).Cells(0).Value)
                     End If
 
                     ' The extension comes from the last dot in the template path.
                     ' "C:\clips\InsertDVD.avi" gives ".avi", and a path with no dot gives ".wmv".
                     PeriodPos = InStrRev(TextBox_DummyAVI.Text, ".")
                     If PeriodPos > 0 Then
-                        MessageText &= Mid(TextBox_DummyAVI.Text, PeriodPos)
+                        TargetFilename &= Mid(TextBox_DummyAVI.Text, PeriodPos)
                     Else
-                        MessageText &= ".wmv"
+                        TargetFilename &= ".wmv"
                     End If
                     If Mid(TextBox_ToDirectory.Text, Len(TextBox_ToDirectory.Text), 1) = "\" Then
-                        MessageText = Trim(TextBox_ToDirectory.Text) & MessageText
+                        TargetFilename = Trim(TextBox_ToDirectory.Text) & TargetFilename
                     Else
-                        MessageText = String.Format("{0}\{1}", Trim(TextBox_ToDirectory.Text), MessageText)
+                        TargetFilename = String.Format("{0}\{1}", Trim(TextBox_ToDirectory.Text), TargetFilename)
                     End If
                     ' Existing files are overwritten only when Replace Existing is checked.
                     ' Otherwise they are counted and left alone.
-                    If Not System.IO.File.Exists(MessageText) Then
-                        System.IO.File.Copy(TextBox_DummyAVI.Text, MessageText, False)
+                    If Not System.IO.File.Exists(TargetFilename) Then
+                        System.IO.File.Copy(TextBox_DummyAVI.Text, TargetFilename, False)
                         SuccessFileCount += 1
                     Else
                         If CheckBox_ReplaceAll.Checked = True Then
-                            System.IO.File.Copy(TextBox_DummyAVI.Text, MessageText, True)
+                            System.IO.File.Copy(TextBox_DummyAVI.Text, TargetFilename, True)
                             SuccessFileReplacedCount += 1
                         Else
                             FileExistCount += 1
